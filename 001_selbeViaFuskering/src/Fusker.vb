@@ -117,6 +117,7 @@ Public Class Fusker
         With results
             .path = path
             .pathSet = FuskerPathSet
+            .MediaType = MediaFormat.getFormat(path)
         End With
         Return results
     End Function

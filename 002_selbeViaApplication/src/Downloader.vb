@@ -346,6 +346,8 @@ Class Downloader
                         Else
                             MySavedFilepath = Cachepath & relPathBase.Host & "\" & filename
                         End If
+                    Case selbeVia.Config.ConfigClass.EDownloadSaveMode.DomainOnly
+                        MySavedFilepath = Cachepath & relPathBase.Host & "\" & relPathBase.Segments(relPathBase.Segments.Length - 1)
                     Case Else
                         MySavedFilepath = Cachepath & relPathBase.Host & Replace(relPathBase.LocalPath, "/", "\")
                 End Select

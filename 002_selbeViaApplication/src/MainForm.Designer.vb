@@ -66,7 +66,7 @@ Partial Class MainForm
         Me.MenuStrip1.Name = "MenuStrip1"
         Me.MenuStrip1.Padding = New System.Windows.Forms.Padding(0)
         Me.MenuStrip1.Size = New System.Drawing.Size(721, 24)
-        Me.MenuStrip1.TabIndex = 1
+        Me.MenuStrip1.TabIndex = 0
         Me.MenuStrip1.Text = "MenuStrip1"
         '
         'PFavoritesMenuItem
@@ -105,7 +105,7 @@ Partial Class MainForm
         Me.ToolStrip1.Padding = New System.Windows.Forms.Padding(0)
         Me.ToolStrip1.Size = New System.Drawing.Size(721, 25)
         Me.ToolStrip1.Stretch = True
-        Me.ToolStrip1.TabIndex = 0
+        Me.ToolStrip1.TabIndex = 1
         '
         'ToolStripLabel1
         '
