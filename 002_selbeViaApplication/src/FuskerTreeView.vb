@@ -8,13 +8,13 @@ Public Class FuskerTreeView
     Inherits System.Windows.Forms.TreeView
 
     Public Sub New()
-        ' In the order of the indices below; the designer's ImageIndex 0 is "not yet loaded".
+        ' The designer's ImageIndex 0, the first image, is "not yet loaded".
         ImageList = New ImageList
-        ImageList.Images.Add(My.Resources.photodDefault)
-        ImageList.Images.Add(My.Resources.photo)
-        ImageList.Images.Add(My.Resources.photoOK)
-        ImageList.Images.Add(My.Resources.photoError)
-        ImageList.Images.Add(My.Resources.photofolder)
+        ImageList.Images.Add("photodDefault", My.Resources.photodDefault)
+        ImageList.Images.Add("photo", My.Resources.photo)
+        ImageList.Images.Add("photoOK", My.Resources.photoOK)
+        ImageList.Images.Add("photoError", My.Resources.photoError)
+        ImageList.Images.Add("photofolder", My.Resources.photofolder)
     End Sub
 
     Public Shadows Property SelectedNode() As FuskerTreeNode
@@ -46,7 +46,7 @@ Public Class FuskerTreeView
             For Each child As FuskerNode In node.Children
                 If child.NodeLevel < depth Then Nodes.Add(New FuskerTreeNode(child, depth))
             Next
-            If Nodes.Count > 0 Then SetImage(4)
+            If Nodes.Count > 0 Then SetImage("photofolder")
         End Sub
 
         Public ReadOnly Property BoundFuskerNode() As FuskerNode
@@ -55,21 +55,21 @@ Public Class FuskerTreeView
             End Get
         End Property
 
-        Private Sub SetImage(ByVal index As Integer)
-            ImageIndex = index
-            SelectedImageIndex = index
+        Private Sub SetImage(ByVal key As String)
+            ImageKey = key
+            SelectedImageKey = key
         End Sub
 
         Private Sub NodeDownloading(ByVal node As FuskerNode) Handles pBoundFuskerNode.NodeDownloading
-            SetImage(1)
+            SetImage("photo")
         End Sub
 
         Private Sub NodeDownloaded(ByVal node As FuskerNode) Handles pBoundFuskerNode.NodeDownloaded
-            SetImage(2)
+            SetImage("photoOK")
         End Sub
 
         Private Sub NodeFailedDownloaded(ByVal node As FuskerNode) Handles pBoundFuskerNode.NodeFailedDownloaded
-            SetImage(3)
+            SetImage("photoError")
         End Sub
     End Class
 End Class
