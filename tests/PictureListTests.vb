@@ -16,7 +16,8 @@ Public Class PictureListTests
         Assert.Equal(New String() {"08", "10", "11", "12"}, items.Select(Function(i) i.Node.ReplacedValue).ToArray())
 
         Dim shown As Func(Of Integer) = Function() session.PictureViewer1.Image.Width
-        items(1).Controls(0).GetType().GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(items(1).Controls(0), New Object() {EventArgs.Empty})
+        ' A click on the second tile.
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(items(1), New Object() {EventArgs.Empty})
         Assert.Equal(42, shown())
         Form.Form_KeyPress(Form, New KeyEventArgs(Keys.PageDown))
         Assert.Equal(43, shown())

@@ -9,7 +9,6 @@ Public Class PictureViewer
     Private pImageSizeMode As SizeMode
 
     Public Sub New()
-        Me.DoubleBuffered = True
         Me.ResizeRedraw = True
     End Sub
 
