@@ -17,6 +17,16 @@ Public Class LeechTests
     End Sub
 
     <Fact>
+    Public Sub ToogleFuskerTreeHidesTheTreesPaneAndShowsItAgain()
+        Dim session As PSession = Fusk("http://h/[1-3].jpg")
+        Assert.True(session.TreeViewContainer.Visible)
+        session.btnToogleFuskerTree.PerformClick()
+        Assert.False(session.TreeViewContainer.Visible)
+        session.btnToogleFuskerTree.PerformClick()
+        Assert.True(session.TreeViewContainer.Visible)
+    End Sub
+
+    <Fact>
     Public Sub LeechDownloadsOnlyTheSelectedBranchAndMarksFailedLeaves()
         For Each name As String In New String() {"1/08", "1/09", "2/08", "3/08"}
             Files("/p/" & name & ".jpg") = Picture(40, 30)

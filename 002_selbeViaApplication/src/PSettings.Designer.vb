@@ -129,7 +129,6 @@ Partial Class PSettings
         Me.numDownloaders.Name = "numDownloaders"
         Me.numDownloaders.Size = New System.Drawing.Size(93, 20)
         Me.numDownloaders.TabIndex = 15
-        Me.numDownloaders.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.numDownloaders.Value = New Decimal(New Integer() {5, 0, 0, 0})
         '
         'Label10
@@ -199,7 +198,6 @@ Partial Class PSettings
         Me.txtPreviewPaneWidth.Name = "txtPreviewPaneWidth"
         Me.txtPreviewPaneWidth.Size = New System.Drawing.Size(93, 20)
         Me.txtPreviewPaneWidth.TabIndex = 2
-        Me.txtPreviewPaneWidth.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.txtPreviewPaneWidth.Value = New Decimal(New Integer() {100, 0, 0, 0})
         '
         'Label1
@@ -417,7 +415,6 @@ Partial Class PSettings
         Me.numMinimumFileSize.Name = "numMinimumFileSize"
         Me.numMinimumFileSize.Size = New System.Drawing.Size(93, 20)
         Me.numMinimumFileSize.TabIndex = 20
-        Me.numMinimumFileSize.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.numMinimumFileSize.Value = New Decimal(New Integer() {1024, 0, 0, 0})
         '
         'PSettings
