@@ -14,6 +14,7 @@ Public Class FuskerTests
             "http://h/1/08.jpg", "http://h/1/09.jpg", "http://h/1/10.jpg",
             "http://h/2/08.jpg", "http://h/2/09.jpg", "http://h/2/10.jpg",
             "http://h/3/08.jpg", "http://h/3/09.jpg", "http://h/3/10.jpg"}, Expand("http://h/[1-3]/[08-10].jpg"))
+        Assert.Equal(New String() {"http://h/x.jpg", "http://h/y.jpg", "http://h/z.jpg"}, Expand("http://h/[x-z].jpg"))
     End Sub
 
     <Fact>
@@ -33,5 +34,6 @@ Public Class FuskerTests
         Assert.Equal(MediaFormat.EFormatType.Image, Fusker.FuskerPath("http://h/[1-2].jpg").RootNode.Children(0).MediaFormat)
         Assert.Equal(MediaFormat.EFormatType.Video, Fusker.FuskerPath("http://h/[1-2].wmv").MediaType)
         Assert.Equal(MediaFormat.EFormatType.NotIdentifable, Fusker.FuskerPath("http://h/[1-2].html").MediaType)
+        Assert.Equal(selbeVia.Application.MediaFormat.EFormatType.Video, selbeVia.Application.MediaFormat.getFormat("clip.AVI"))
     End Sub
 End Class

@@ -1,6 +1,7 @@
 Imports System.IO
 Imports selbeVia.Application
 Imports selbeVia.Config
+Imports selbeVia.Fuskering
 
 Public Class LeechTests
     Inherits TestSupport
@@ -55,6 +56,25 @@ Public Class LeechTests
         Assert.Equal(Picture(40, 30), File.ReadAllBytes(cached))
         Leech(session, session.btnDownloadNoCache)
         Assert.Equal(Files("/p/08.jpg"), File.ReadAllBytes(cached))
+    End Sub
+
+    <Fact>
+    Public Sub AWorkerReportsOnceForEachRunAndAFailedRunAsNoResult()
+        Dim queue As New Queue(Of FuskerNode)
+        Dim worker As New Downloader.DownloadWorker(New Downloader.DownloadWorker.DownloadArguments(queue, "", False, ConfigClass.EDownloadSaveMode.OneLevelSub, 0))
+        Dim results As New List(Of Downloader.DownloadWorker.DoneDownloadArguments)
+        AddHandler worker.DoneWorking, Sub(result) results.Add(result)
+        worker.BeginWork()
+        PumpUntil(Function() results.Count = 1)
+
+        ' With an item and no cache folder, the second run's work function throws.
+        queue.Enqueue(Fusker.FuskerPath("http://h/08.jpg").RootNode)
+        worker.IsDone = False
+        worker.BeginWork()
+        PumpUntil(Function() results.Count >= 2)
+        Assert.Equal(2, results.Count)
+        Assert.Null(results(1))
+        Assert.True(worker.IsDone)
     End Sub
 
     <Theory>

@@ -231,7 +231,6 @@ Public Class Fusker
         ''' <remarks></remarks>
         Private Sub ParseFuskerValue(ByVal FuskerValue As String)
             ' Convert fusker value to numerical values
-            MsgBox(FuskerValue)
             FuskerValue = FuskerValue.Replace("[", "")
             FuskerValue = FuskerValue.Replace("]", "")
             Dim RangeBegin As String = FuskerValue.Split("-"c)(0)

@@ -113,7 +113,7 @@ Class Downloader
         End If
         ' If the last worker to finish was aborted, DownloaderWasAborted is raised instead of
         ' DownloaderIsDone.
-        If Result.WasAborted Then
+        If Result IsNot Nothing AndAlso Result.WasAborted Then
             Dim allDone As Boolean = True
             For Each DownloadWorker As DownloadWorker In Me.DownloadWorkers
                 If Not DownloadWorker.IsDone Then allDone = False
@@ -202,7 +202,8 @@ Class Downloader
             ' BeginWork invokes this function, so it must be set before the worker starts.
             Me.DoWorkFunction = AddressOf BeginDownloadLoop
 
-            AddHandler Me.ProgressChanged, AddressOf MyProgressChanged
+            ' A run that threw never set IsDone, so reporting done sets it too.
+            AddHandler Me.DoneWorking, Sub() IsDone = True
             IsDone = False
         End Sub
 

@@ -37,13 +37,13 @@ Friend MustInherit Class GenericAsyncWorker(Of A, R, P)
     Sub New(ByVal arguments As A)
         Me.Worker.WorkerReportsProgress = True
         Me.DoWorkArguments = arguments
-    End Sub
-
-    Public Sub BeginWork()
 
         AddHandler Me.Worker.DoWork, AddressOf Worker_DoWork
         AddHandler Me.Worker.RunWorkerCompleted, AddressOf Worker_RunWorkerCompleted
         AddHandler Me.Worker.ProgressChanged, AddressOf Worker_ProgressChanged
+    End Sub
+
+    Public Sub BeginWork()
 
         ' RunWorkerAsync throws InvalidOperationException while the worker is still busy.
         Worker.RunWorkerAsync(DoWorkArguments)
@@ -66,9 +66,13 @@ Friend MustInherit Class GenericAsyncWorker(Of A, R, P)
     End Sub
 
     Private Sub Worker_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs)
-        ' Reading e.Result rethrows the work function's exception, wrapped in
-        ' TargetInvocationException, when it threw.
-        RaiseEvent DoneWorking(e.Result)
+        ' When the work function threw, reading e.Result would rethrow its exception, so the
+        ' failure is reported as no result.
+        If e.Error IsNot Nothing Then
+            RaiseEvent DoneWorking(Nothing)
+        Else
+            RaiseEvent DoneWorking(e.Result)
+        End If
     End Sub
 
 

@@ -50,6 +50,7 @@ Public Class MainForm
     ''' the focused control does.
     ''' </summary>
     Public Sub Form_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+        e.Handled = False
         If (Me.DockPanel4.ActiveDocument Is Nothing) Then
             Return
         End If
@@ -85,7 +86,6 @@ Public Class MainForm
 
             End If
         End If
-        e.Handled = False
     End Sub
 
     Private Sub Form1_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load

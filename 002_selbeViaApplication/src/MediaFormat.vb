@@ -17,8 +17,8 @@ Friend Class MediaFormat
         Dim VideoExt As String() = {"avi", "mpg", "mpeg", "wmv"}
         Dim ImageExt As String() = {"gif", "jpg", "jpeg", "png", "bmp"}
         ' Takes the text after the last dot; with no dot the whole path counts as the extension.
-        ' Matching is case-sensitive, so "clip.AVI" and "a.b\file" both give NotIdentifable.
-        Ext = TargetPath.Substring(TargetPath.LastIndexOf(".") + 1, TargetPath.Length - TargetPath.LastIndexOf(".") - 1)
+        ' Matching ignores case, so "clip.AVI" is a video; "a.b\file" gives NotIdentifable.
+        Ext = TargetPath.Substring(TargetPath.LastIndexOf(".") + 1, TargetPath.Length - TargetPath.LastIndexOf(".") - 1).ToLower
 
         For Each extLine As String In VideoExt
             If extLine = Ext Then

@@ -129,7 +129,7 @@ Public Class PSession
 
 
     Dim CurrentDownloader As Downloader
-    Dim pSessionIsIdle As Boolean
+    Dim pSessionIsIdle As Boolean = True
     Public Sub DownloadSelected(ByVal useCache As Boolean)
         ' Only one downloader runs at a time. A click while it is Active is ignored rather than
         ' queued.
@@ -254,9 +254,13 @@ Public Class PSession
         Try
             Dim freader As New System.IO.StreamReader(pictureItem.Node.DownloadedFileURI)
 
-            Dim Img As System.Drawing.Image = System.Drawing.Image.FromStream(freader.BaseStream)
-
+            ' The image reads its stream for as long as it lives, so it gets a copy in memory and
+            ' the file is closed before it is decoded.
+            Dim ImgStream As New System.IO.MemoryStream
+            freader.BaseStream.CopyTo(ImgStream)
             freader.Close()
+
+            Dim Img As System.Drawing.Image = System.Drawing.Image.FromStream(ImgStream)
 
             'gooi in viewer
             PictureListControl1.FlowLayoutPanel1.ScrollControlIntoView(pictureItem)

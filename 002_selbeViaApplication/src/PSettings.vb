@@ -69,7 +69,7 @@ Public Class PSettings
     End Sub
 
     Private Sub Panel1_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Panel1.Paint
-        e.Graphics.DrawLine(Pens.Firebrick, 0, e.ClipRectangle.Bottom - 1, e.ClipRectangle.Right, e.ClipRectangle.Bottom - 1)
+        e.Graphics.DrawLine(Pens.Firebrick, 0, Panel1.Height - 1, Panel1.Width, Panel1.Height - 1)
     End Sub
 
     Private Sub btnOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOpen.Click
