@@ -19,21 +19,21 @@ Public Class Fusker
     ''' </remarks>
     Public Shared Function FuskerPath(ByVal TargetPath As String) As FuskerResult
         ' Each bracket becomes a PathPart and is replaced in the path by a "$level£" marker.
-        Dim preeResults As ParseResult = ParsePath(TargetPath)
-        Dim FuskerPathSet As List(Of PathPart) = preeResults.pathSet
+        Dim parseResults As ParseResult = ParsePath(TargetPath)
+        Dim FuskerPathSet As List(Of PathPart) = parseResults.pathSet
 
         ' Create Node tree
-        Dim rootNode As New FuskerNode(-1, preeResults.MediaType)
-        rootNode.InnerPath = preeResults.path
-        rootNode.LoadChildren(FuskerPathSet, preeResults.MediaType)
+        Dim rootNode As New FuskerNode(-1, parseResults.MediaType)
+        rootNode.InnerPath = parseResults.path
+        rootNode.LoadChildren(FuskerPathSet, parseResults.MediaType)
 
         ' Create results
         Dim results As New FuskerResult
         With results
             ' Equals the number of bracket parts. Leaves sit at level TreeDepth - 1.
-            .TreeDepth = preeResults.pathSet.Count
+            .TreeDepth = parseResults.pathSet.Count
             .RootNode = rootNode
-            .MediaType = preeResults.MediaType
+            .MediaType = parseResults.MediaType
         End With
         ' Return
 
@@ -56,8 +56,8 @@ Public Class Fusker
         ' Create new fusker part set
         Dim FuskerPathSet As New List(Of PathPart)
 
-        ' Set preeStart and CurrentLevel
-        Dim preeStart As Integer = 0
+        ' Set searchStart and CurrentLevel
+        Dim searchStart As Integer = 0
         Dim CurrentLevel As Integer = 0
 
         ' ########################################
@@ -65,10 +65,10 @@ Public Class Fusker
         '  ########################################
 
         Do
-            ' Both searches start at preeStart, so the "]" found is the first one after the
+            ' Both searches start at searchStart, so the "]" found is the first one after the
             ' previous marker.
-            Dim start As Integer = path.IndexOf("[", preeStart)
-            Dim [End] As Integer = path.IndexOf("]", preeStart)
+            Dim start As Integer = path.IndexOf("[", searchStart)
+            Dim [End] As Integer = path.IndexOf("]", searchStart)
             Dim FuskerValue As String
             Dim NewFuskerPart As PathPart
 
@@ -101,9 +101,9 @@ Public Class Fusker
             path = path.Remove(start, FuskerValue.Length)
             path = path.Insert(start, newFuskValue)
 
-            ' Set new Pree start
+            ' Set new search start
             Dim diff As Integer = (FuskerValue.Length - newFuskValue.Length)
-            preeStart = [End] + 1 - diff
+            searchStart = [End] + 1 - diff
 
             ' Add to List
             FuskerPathSet.Add(NewFuskerPart)

@@ -129,7 +129,6 @@ Public Class FuskerNode
             ' No Children. Add this to Targets
             TargetList.Add(Me)
         Else
-            Dim newTargetList As New List(Of FuskerNode)
             For Each child As FuskerNode In Children
                 ' Continue deeper
                 child.GetTargetNodes(TargetList)
@@ -147,7 +146,6 @@ Public Class FuskerNode
             ' No Children. Add this to Targets
             TargetList.Add(Me.InnerPath)
         Else
-            Dim newTargetList As New List(Of String)
             For Each child As FuskerNode In Children
                 ' Continue deeper
                 child.GetTargetNodesResults(TargetList)
