@@ -1,10 +1,6 @@
-Imports System.ComponentModel
 Imports System.Net
-Imports System.Uri
 
 Imports selbeVia.Fuskering
-Imports selbeVia.Data
-Imports selbeVia.Mediaprocessing
 Imports System.IO
 
 ''' <summary>
@@ -117,13 +113,11 @@ Class Downloader
             Dim allDone As Boolean = True
             For Each DownloadWorker As DownloadWorker In Me.DownloadWorkers
                 If Not DownloadWorker.IsDone Then allDone = False
-                DownloadWorker = Nothing
             Next
             If allDone Then
                 For Each DownloadWorker As DownloadWorker In Me.DownloadWorkers
                     RemoveHandler DownloadWorker.DoneWorking, AddressOf DoneLoadingImages
                     RemoveHandler DownloadWorker.ProgressChanged, AddressOf ProgressChanged
-                    DownloadWorker = Nothing
                 Next
                 Me.DownloaderStatus = EDownloaderStatus.Idle
                 RaiseEvent DownloaderWasAborted()
@@ -243,8 +237,7 @@ Class Downloader
                     IsDone = True
                     Return args
                 End If
-                Dim LocalPath As String
-                Dim FileUri As FuskerNode
+                Dim TargetNode As FuskerNode
                 Dim DownloadedPath As String
                 ' Count and Dequeue must run under one lock on the shared queue. Otherwise two
                 ' workers could both see one item left, and the second Dequeue would throw. Both
@@ -255,7 +248,7 @@ Class Downloader
                     IsDone = True
                     Return New DoneDownloadArguments
                 Else
-                    FileUri = arg.DownloadQueue.Dequeue()
+                    TargetNode = arg.DownloadQueue.Dequeue()
                     System.Threading.Monitor.Exit(arg.DownloadQueue)
                 End If
                 ' An item dequeued just before a stop is dropped without any progress report.
@@ -265,17 +258,17 @@ Class Downloader
                     IsDone = True
                     Return args
                 End If
-                Me.ReportProgress(New ProgressArgument(FileUri, Nothing, ProgressArgument.EWorkerStatus.Downloading), 0)
+                Me.ReportProgress(New ProgressArgument(TargetNode, Nothing, ProgressArgument.EWorkerStatus.Downloading), 0)
 
                 ' A Nothing entry ends this worker as finished, not aborted.
-                If FileUri Is Nothing Then
+                If TargetNode Is Nothing Then
                     Dim Args As New DoneDownloadArguments
                     Args.WasAborted = False
                     IsDone = True
                     Return Args
                 End If
 
-                DownloadedPath = DownloadFileToCache(FileUri.InnerPath, arg.DownloadCachePath, arg.OverrideCache, arg.SaveMethod, arg.MinimumSize)
+                DownloadedPath = DownloadFileToCache(TargetNode.InnerPath, arg.DownloadCachePath, arg.OverrideCache, arg.SaveMethod, arg.MinimumSize)
                 If Me.StopDownloading Then
                     Dim args As New DoneDownloadArguments
                     args.WasAborted = True
@@ -285,9 +278,9 @@ Class Downloader
 
                 ' An empty path marks a failed or too-small download.
                 If DownloadedPath = "" Then
-                    Me.ReportProgress(New ProgressArgument(FileUri, DownloadedPath, ProgressArgument.EWorkerStatus.Failed), 0)
+                    Me.ReportProgress(New ProgressArgument(TargetNode, DownloadedPath, ProgressArgument.EWorkerStatus.Failed), 0)
                 Else
-                    Me.ReportProgress(New ProgressArgument(FileUri, DownloadedPath, ProgressArgument.EWorkerStatus.Downloaded), 0)
+                    Me.ReportProgress(New ProgressArgument(TargetNode, DownloadedPath, ProgressArgument.EWorkerStatus.Downloaded), 0)
                 End If
 
             End While
@@ -314,14 +307,14 @@ Class Downloader
         ''' </summary>
         Private Function DownloadFileToCache(ByVal Path As String, ByVal Cachepath As String, ByVal OverrideCache As Boolean, ByVal saveMethod As Config.ConfigClass.EDownloadSaveMode, ByVal minimumFileSize As Integer) As String
 
-            Dim MySavedFilename As String
+            Dim MySavedFolder As String
 
-            Dim MyOwebC As New WebClient
+            Dim MyWebClient As New WebClient
 
             ' Path must be an absolute URI; it is parsed outside both Try blocks.
-            Dim relPathBase As Uri = New Uri(Path)
+            Dim TargetUri As Uri = New Uri(Path)
 
-            MySavedFilename = ""
+            MySavedFolder = ""
             Dim MySavedFilepath As String = ""
 
             ' Cachepath must not be empty, since its last character is read. "C:\cache" becomes
@@ -333,24 +326,23 @@ Class Downloader
                     Case selbeVia.Config.ConfigClass.EDownloadSaveMode.Custom
                         Throw New NotImplementedException()
                     Case selbeVia.Config.ConfigClass.EDownloadSaveMode.EntirePath
-                        Dim absolutoryPath As String
                         Dim filename As String
                         Dim localPathIdent As String = ""
-                        filename = relPathBase.Segments(relPathBase.Segments.Length - 1)
-                        If relPathBase.Segments.Length > 2 Then
-                            For I = 0 To relPathBase.Segments.Length - 2
-                                Dim Segment As String = relPathBase.Segments(I)
+                        filename = TargetUri.Segments(TargetUri.Segments.Length - 1)
+                        If TargetUri.Segments.Length > 2 Then
+                            For I = 0 To TargetUri.Segments.Length - 2
+                                Dim Segment As String = TargetUri.Segments(I)
                                 If I > 1 Then localPathIdent += "_"
                                 localPathIdent += Segment.Replace("/", "")
                             Next
-                            MySavedFilepath = Cachepath + relPathBase.Host + "\" + localPathIdent + "\" + filename
+                            MySavedFilepath = Cachepath + TargetUri.Host + "\" + localPathIdent + "\" + filename
                         Else
-                            MySavedFilepath = Cachepath & relPathBase.Host & "\" & filename
+                            MySavedFilepath = Cachepath & TargetUri.Host & "\" & filename
                         End If
                     Case selbeVia.Config.ConfigClass.EDownloadSaveMode.DomainOnly
-                        MySavedFilepath = Cachepath & relPathBase.Host & "\" & relPathBase.Segments(relPathBase.Segments.Length - 1)
+                        MySavedFilepath = Cachepath & TargetUri.Host & "\" & TargetUri.Segments(TargetUri.Segments.Length - 1)
                     Case Else
-                        MySavedFilepath = Cachepath & relPathBase.Host & Replace(relPathBase.LocalPath, "/", "\")
+                        MySavedFilepath = Cachepath & TargetUri.Host & Replace(TargetUri.LocalPath, "/", "\")
                 End Select
 
 
@@ -364,10 +356,9 @@ Class Downloader
                     Return ""
                 End If
 
-                ' MySavedFilename holds the folder part. cache\h\a_b\c.jpg gives cache\h\a_b,
-                ' which is created before the download.
+                ' cache\h\a_b\c.jpg gives cache\h\a_b, which is created before the download.
                 Dim lastIndx As Integer = MySavedFilepath.LastIndexOf("\")
-                MySavedFilename = MySavedFilepath.Remove(lastIndx, MySavedFilepath.Length - lastIndx)
+                MySavedFolder = MySavedFilepath.Remove(lastIndx, MySavedFilepath.Length - lastIndx)
                 If MySavedFilepath.Length = 0 Then
                     Throw New System.Exception
                 End If
@@ -378,12 +369,12 @@ Class Downloader
             Try
                 ' An existing file is reused without checking its size against minimumFileSize.
                 If OverrideCache Or Not (System.IO.File.Exists(MySavedFilepath)) Then
-                    MyOwebC.Headers.Add(HttpRequestHeader.Referer, relPathBase.ToString)
+                    MyWebClient.Headers.Add(HttpRequestHeader.Referer, TargetUri.ToString)
 
-                    System.IO.Directory.CreateDirectory(MySavedFilename)
+                    System.IO.Directory.CreateDirectory(MySavedFolder)
                     ' The whole file is held in memory, and this call is not interrupted, so
                     ' StopDownloading takes effect only after it returns.
-                    Dim Bytes = MyOwebC.DownloadData(relPathBase)
+                    Dim Bytes = MyWebClient.DownloadData(TargetUri)
                     Dim size As Integer = Bytes.Length
                     ' Nothing is written for a short file, although its folder already exists. The
                     ' loop reports it as Failed.
@@ -406,7 +397,7 @@ Class Downloader
                     Return MySavedFilepath
                 End If
             Catch ex As Exception
-                Trace.WriteLine("Download fail: " & ex.Message & " - " & relPathBase.ToString)
+                Trace.WriteLine("Download fail: " & ex.Message & " - " & TargetUri.ToString)
                 Return ""
             End Try
 
