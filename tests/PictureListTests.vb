@@ -19,13 +19,13 @@ Public Class PictureListTests
         ' A click on the second tile.
         GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(items(1), New Object() {EventArgs.Empty})
         Assert.Equal(42, shown())
-        Form.Form_KeyPress(Form, New KeyEventArgs(Keys.PageDown))
+        Form.MainForm_KeyDown(Form, New KeyEventArgs(Keys.PageDown))
         Assert.Equal(43, shown())
-        Form.Form_KeyPress(Form, New KeyEventArgs(Keys.End))
+        Form.MainForm_KeyDown(Form, New KeyEventArgs(Keys.End))
         Assert.Equal(44, shown())
-        Form.Form_KeyPress(Form, New KeyEventArgs(Keys.Home))
+        Form.MainForm_KeyDown(Form, New KeyEventArgs(Keys.Home))
         Assert.Equal(41, shown())
-        Form.Form_KeyPress(Form, New KeyEventArgs(Keys.PageUp))
+        Form.MainForm_KeyDown(Form, New KeyEventArgs(Keys.PageUp))
         Assert.Equal(41, shown())
     End Sub
 End Class

@@ -46,10 +46,9 @@ Public Class MainForm
     End Sub
 
     ''' <summary>
-    ''' This runs on KeyDown despite its name. KeyPreview is set on the form, so it sees keys before
-    ''' the focused control does.
+    ''' KeyPreview is set on the form, so it sees keys before the focused control does.
     ''' </summary>
-    Public Sub Form_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Public Sub MainForm_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         e.Handled = False
         If (Me.DockPanel4.ActiveDocument Is Nothing) Then
             Return
@@ -62,22 +61,21 @@ Public Class MainForm
                 Dim session As PSession = bscc.CarriedBrowseSession
 
 
-                ' Key values 34, 33, 36 and 35 are Page Down, Page Up, Home and End. Only tabs
-                ' carrying a PSession page this way; plain browser tabs ignore these keys.
+                ' Only tabs carrying a PSession page this way; plain browser tabs ignore these keys.
                 Select Case e.KeyValue
-                    Case 34 'Page Down
+                    Case Keys.PageDown
                         e.Handled = True
                         e.SuppressKeyPress = True
                         session.DoNavigate(BrowseSessionControl.ENavigation.Forward)
-                    Case 33 'page up
+                    Case Keys.PageUp
                         e.Handled = True
                         e.SuppressKeyPress = True
                         session.DoNavigate(BrowseSessionControl.ENavigation.Backward)
-                    Case 36 'pos 1
+                    Case Keys.Home
                         e.Handled = True
                         e.SuppressKeyPress = True
                         session.DoNavigate(BrowseSessionControl.ENavigation.Beginning)
-                    Case 35 'end
+                    Case Keys.End
                         e.Handled = True
                         e.SuppressKeyPress = True
                         session.DoNavigate(BrowseSessionControl.ENavigation.Ending)
@@ -88,7 +86,7 @@ Public Class MainForm
         End If
     End Sub
 
-    Private Sub Form1_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+    Private Sub MainForm_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
 
         Me.DockPanel4.Parent = Me
         VS2005Style.Extender.SetSchema(Me.DockPanel4, VS2005Style.Extender.Schema.VisualStudio2005)
@@ -107,17 +105,17 @@ Public Class MainForm
             txtURL.Focus()
             Return
         End If
-        Dim com As BrowseSessionControlCarrier = New BrowseSessionControlCarrier
+        Dim carrier As BrowseSessionControlCarrier = New BrowseSessionControlCarrier
         Dim session As PBrowser = New PBrowser(url)
-        session.ControlCarrier = com
-        com.txtSessionURL.Text = url
-        com.CarriedBrowseSession = session
-        com.BrowseSessionToolstripContainer.ContentPanel.Controls.Add(session)
-        com.TabText = "Browse-session"
-        CType(com, Form).Text = "test"
-        CType(com, Form).Icon = System.Drawing.Icon.FromHandle(My.Resources.photo.GetHicon())
-        CType(com, Form).Icon = My.Resources.icon
-        OpenBrowseSessionControl(com)
+        session.ControlCarrier = carrier
+        carrier.txtSessionURL.Text = url
+        carrier.CarriedBrowseSession = session
+        carrier.BrowseSessionToolstripContainer.ContentPanel.Controls.Add(session)
+        carrier.TabText = "Browse-session"
+        carrier.Text = "test"
+        carrier.Icon = System.Drawing.Icon.FromHandle(My.Resources.photo.GetHicon())
+        carrier.Icon = My.Resources.icon
+        OpenBrowseSessionControl(carrier)
     End Sub
 
     Public Sub StartFusker(ByVal url As String)
@@ -132,14 +130,14 @@ Public Class MainForm
         ' saved at once. The URL dropdown is filled from this list.
         ConfigManager.Configuration.LastFuskerings.Add(url)
         ConfigManager.Save()
-        Dim com As BrowseSessionControlCarrier = New BrowseSessionControlCarrier
-        Dim session As PSession = New PSession(url, com)
-        com.CarriedBrowseSession = session
-        com.BrowseSessionToolstripContainer.ContentPanel.Controls.Add(session)
-        com.TabText = "Fusker - Session"
-        CType(com, Form).Text = "test"
-        CType(com, Form).Icon = My.Resources.icon
-        OpenBrowseSessionControl(com)
+        Dim carrier As BrowseSessionControlCarrier = New BrowseSessionControlCarrier
+        Dim session As PSession = New PSession(url, carrier)
+        carrier.CarriedBrowseSession = session
+        carrier.BrowseSessionToolstripContainer.ContentPanel.Controls.Add(session)
+        carrier.TabText = "Fusker - Session"
+        carrier.Text = "test"
+        carrier.Icon = My.Resources.icon
+        OpenBrowseSessionControl(carrier)
     End Sub
 
     Public Sub OpenBrowseSessionControl(ByVal browseSessionControlCarrier As BrowseSessionControlCarrier)
