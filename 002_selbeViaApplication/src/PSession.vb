@@ -4,8 +4,6 @@ Imports selbeVia.Config
 Public Class PSession
     Inherits BrowseSessionControl
 
-    Private Fusker As selbeVia.Fuskering.Fusker
-
     Private LastSelected As PictureListItem
     Private LastSelectedIndex As Integer
     Private Config As selbeVia.Config.Container
@@ -215,8 +213,6 @@ Public Class PSession
             PictureListControl1.SuspendLayout()
 
             For Each FuskerNode As selbeVia.Fuskering.FuskerNode In NodesToView
-                Dim tmpPictureListItem As New PictureListItem(FuskerNode)
-
                 ' Nodes whose download failed are left out, so list indices count only the items
                 ' shown.
                 If FuskerNode.ErrorWhileDownload = True Then
