@@ -61,10 +61,7 @@ Public Class MemberServices
         End Property
 
         Private pFuskerName As String
-        ''' <summary>
-        ''' NewProperty reads and writes pFuskerName.
-        ''' </summary>
-        Public Property NewProperty As String
+        Public Property FuskerName As String
             Get
                 Return pFuskerName
             End Get
